@@ -1,0 +1,4 @@
+Partial Class FORM_A
+    Inherits System.Windows.Forms.Form
+
+End Class

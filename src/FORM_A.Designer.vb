@@ -1,0 +1,194 @@
+Option Compare Text
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FORM_A
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    Public ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents BOPEN As System.Windows.Forms.Button
+    Public WithEvents BSAVE As System.Windows.Forms.Button
+    Public WithEvents BSOBRE As System.Windows.Forms.Button
+    Public WithEvents BSAIR As System.Windows.Forms.Button
+    Public WithEvents LINGUAPROG As System.Windows.Forms.ComboBox
+    Public WithEvents _INICIO_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents _INICIO_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents _INICIO_TabPage2 As System.Windows.Forms.TabPage
+    Public dlgopen As System.Windows.Forms.OpenFileDialog
+    Public dlgsaveas As System.Windows.Forms.SaveFileDialog
+    Public WithEvents _INICIO_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents INICIO As System.Windows.Forms.TabControl
+    Public WithEvents Label29 As System.Windows.Forms.Label
+    Public WithEvents COMBOIOS As System.Windows.Forms.DataGridView
+    Public WithEvents NSX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents PIDMX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents PIAX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents IVAX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents VMINX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents VMAXX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents PALX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents LX As System.Windows.Forms.NumericUpDown
+    Public WithEvents AAX As System.Windows.Forms.CheckBox
+    Public WithEvents AMX As System.Windows.Forms.CheckBox
+    Public WithEvents ADX As System.Windows.Forms.CheckBox
+    Public WithEvents SBCOMB As System.Windows.Forms.HScrollBar
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents LCX As System.Windows.Forms.CheckedListBox
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents BCALCULATE As System.Windows.Forms.Button
+    Public WithEvents RESULT As System.Windows.Forms.DataGridView
+    Public WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents AX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents MUCX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents IX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents EX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents AX1 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents MUCX1 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents IX1 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents EX1 As System.Windows.Forms.NumericUpDown
+    Public WithEvents CAS2 As System.Windows.Forms.CheckBox
+    Public WithEvents CAS1 As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Public WithEvents RC2X As System.Windows.Forms.CheckBox
+    Public WithEvents RC1X As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents RAX As System.Windows.Forms.RadioButton
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents IVAX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents VMINX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents VMAXX2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents BTABELAS As System.Windows.Forms.Button
+    Public WithEvents BFILME As System.Windows.Forms.Button
+    Public WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Public WithEvents FC2X As System.Windows.Forms.RadioButton
+    Public WithEvents FC1X As System.Windows.Forms.RadioButton
+    Public WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Public WithEvents FAX As System.Windows.Forms.RadioButton
+    Public WithEvents FMX As System.Windows.Forms.RadioButton
+    Public WithEvents FDX As System.Windows.Forms.RadioButton
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents VMAXX3 As System.Windows.Forms.NumericUpDown
+    Public WithEvents TFILME As System.Windows.Forms.DataGridView
+    Public WithEvents GFILME As System.Windows.Forms.DataVisualization.Charting.Chart
+    Public WithEvents PROGR1 As System.Windows.Forms.ProgressBar
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents SBTIME As System.Windows.Forms.HScrollBar
+    Public WithEvents _INICIO_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents PROGR2 As System.Windows.Forms.ProgressBar
+    Public WithEvents BYT As System.Windows.Forms.Button
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents IVAX4 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents VMINX4 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents VMAXX4 As System.Windows.Forms.NumericUpDown
+    Public WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Public WithEvents YTC2X As System.Windows.Forms.CheckBox
+    Public WithEvents YTC1X As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Public WithEvents YTAX As System.Windows.Forms.RadioButton
+    Public WithEvents YTMX As System.Windows.Forms.RadioButton
+    Public WithEvents YTDX As System.Windows.Forms.RadioButton
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents NSX4 As System.Windows.Forms.NumericUpDown
+    Public WithEvents TYT As System.Windows.Forms.DataGridView
+    Public WithEvents GYT As System.Windows.Forms.DataVisualization.Charting.Chart
+    Public WithEvents _INICIO_TabPage5 As System.Windows.Forms.TabPage
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents IVAX5 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents VMINX5 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label31 As System.Windows.Forms.Label
+    Public WithEvents VMAXX5 As System.Windows.Forms.NumericUpDown
+    Public WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Public WithEvents XYC2X As System.Windows.Forms.CheckBox
+    Public WithEvents XYC1X As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Public WithEvents XYAX As System.Windows.Forms.RadioButton
+    Public WithEvents XYMX As System.Windows.Forms.RadioButton
+    Public WithEvents XYDX As System.Windows.Forms.RadioButton
+    Public WithEvents PROGR3 As System.Windows.Forms.ProgressBar
+    Public WithEvents BXY As System.Windows.Forms.Button
+    Public WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Public WithEvents XYVABSX As System.Windows.Forms.CheckBox
+    Public WithEvents XYVMINX As System.Windows.Forms.CheckBox
+    Public WithEvents XYVMAXX As System.Windows.Forms.CheckBox
+    Public WithEvents XYAEX As System.Windows.Forms.CheckBox
+    Public WithEvents TXY As System.Windows.Forms.DataGridView
+    Public WithEvents _INICIO_TabPage6 As System.Windows.Forms.TabPage
+    Public WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Public WithEvents VYVGERX As System.Windows.Forms.CheckBox
+    Public WithEvents VYVMINX As System.Windows.Forms.CheckBox
+    Public WithEvents VYVMAXX As System.Windows.Forms.CheckBox
+    Public WithEvents Label32 As System.Windows.Forms.Label
+    Public WithEvents NSX6 As System.Windows.Forms.NumericUpDown
+    Public WithEvents PROGR4 As System.Windows.Forms.ProgressBar
+    Public WithEvents BVY As System.Windows.Forms.Button
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents IVAX6 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents VMINX6 As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label35 As System.Windows.Forms.Label
+    Public WithEvents VMAXX6 As System.Windows.Forms.NumericUpDown
+    Public WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Public WithEvents VYC2X As System.Windows.Forms.CheckBox
+    Public WithEvents VYC1X As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Public WithEvents VYAX As System.Windows.Forms.RadioButton
+    Public WithEvents VYMX As System.Windows.Forms.RadioButton
+    Public WithEvents VYDX As System.Windows.Forms.RadioButton
+    Public WithEvents TVY As System.Windows.Forms.DataGridView
+    Public WithEvents GXY As System.Windows.Forms.DataVisualization.Charting.Chart
+    Public WithEvents GVY As System.Windows.Forms.DataVisualization.Charting.Chart
+    Public WithEvents LOCA As System.Windows.Forms.CheckBox
+    Public WithEvents Label37 As System.Windows.Forms.Label
+    Public WithEvents ATRX As System.Windows.Forms.NumericUpDown
+    Public WithEvents N As System.Windows.Forms.Label
+    Public WithEvents NTRX As System.Windows.Forms.NumericUpDown
+    Public WithEvents LNMV As System.Windows.Forms.CheckBox
+    Public WithEvents RMX As System.Windows.Forms.RadioButton
+    Public WithEvents RDX As System.Windows.Forms.RadioButton
+    Public WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Public WithEvents UNIT2 As System.Windows.Forms.RadioButton
+    Public WithEvents UNIT1 As System.Windows.Forms.RadioButton
+    Public WithEvents RELAT As System.Windows.Forms.CheckBox
+    Public WithEvents PROGR33 As System.Windows.Forms.ProgressBar
+    Public WithEvents CP As System.Windows.Forms.DataGridView
+    Public WithEvents C1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents C2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents Label36 As System.Windows.Forms.Label
+    Public WithEvents NMVX As System.Windows.Forms.NumericUpDown
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Public WithEvents EXPCSV As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents RESACTUAL As System.Windows.Forms.Label
+    Public WithEvents GRAF1 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Public WithEvents Label38 As System.Windows.Forms.Label
+    Public WithEvents Label39 As System.Windows.Forms.Label
+End Class
