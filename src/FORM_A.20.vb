@@ -91,7 +91,7 @@ Partial Public Class FORM_A
             For INT2 = 1 To UBound(A1T)
                 ' Item texts have the form "N_name", so part 0 is the combination number. For
                 ' example, "3_xyz" gives "3".
-                A2T = Split(A1T(INT2), "_", , CompareMethod.Text)
+                A2T = Split(A1T(INT2), "_", , Microsoft.VisualBasic.CompareMethod.Text)
                 If A2T(0) = CStr(INT1) Then
                     AUX1B = True
                     Exit For
@@ -183,7 +183,7 @@ Partial Public Class FORM_A
             AUX1B = False
 
             For INT2 = 1 To UBound(A1T)
-                A2T = Split(A1T(INT2), "_", , CompareMethod.Text)
+                A2T = Split(A1T(INT2), "_", , Microsoft.VisualBasic.CompareMethod.Text)
                 If A2T(0) = CStr(INT1) Then
                     AUX1B = True
                     Exit For

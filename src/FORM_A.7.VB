@@ -184,7 +184,7 @@ Partial Public Class FORM_A
                                 A1T(INT1) = PVIRGULA(A1T(INT1))
                             Next
 
-                            INT3 = Len(A1T(4)) - Len(Replace(A1T(4), "#", "")) - 1
+                            INT3 = Len(A1T(4)) - Len(Strings.Replace(A1T(4), "#", "")) - 1
 
                             ' CONSTRUÇÃO DA TABELA DE RESULTADOS INICIAL
 
