@@ -547,7 +547,6 @@ Partial Class FORM_A
         Me.MUCX2.Name = "MUCX2"
         Me.MUCX2.Size = New System.Drawing.Size(115, 20)
         Me.MUCX2.TabIndex = 22
-        Me.MUCX2.ThousandsSeparator = True
         Me.MUCX2.Value = New Decimal(New Integer() {25000, 0, 0, 0})
         '
         'Label17
@@ -573,7 +572,6 @@ Partial Class FORM_A
         Me.IX2.Name = "IX2"
         Me.IX2.Size = New System.Drawing.Size(115, 20)
         Me.IX2.TabIndex = 21
-        Me.IX2.ThousandsSeparator = True
         Me.IX2.Value = New Decimal(New Integer() {160000000, 0, 0, 0})
         '
         'Label18
@@ -600,7 +598,6 @@ Partial Class FORM_A
         Me.EX2.Name = "EX2"
         Me.EX2.Size = New System.Drawing.Size(115, 20)
         Me.EX2.TabIndex = 20
-        Me.EX2.ThousandsSeparator = True
         Me.EX2.Value = New Decimal(New Integer() {32000, 0, 0, 0})
         '
         'GroupBox1
@@ -684,7 +681,6 @@ Partial Class FORM_A
         Me.MUCX1.Name = "MUCX1"
         Me.MUCX1.Size = New System.Drawing.Size(115, 20)
         Me.MUCX1.TabIndex = 16
-        Me.MUCX1.ThousandsSeparator = True
         Me.MUCX1.Value = New Decimal(New Integer() {25000, 0, 0, 0})
         '
         'Label10
@@ -710,7 +706,6 @@ Partial Class FORM_A
         Me.IX1.Name = "IX1"
         Me.IX1.Size = New System.Drawing.Size(115, 20)
         Me.IX1.TabIndex = 15
-        Me.IX1.ThousandsSeparator = True
         Me.IX1.Value = New Decimal(New Integer() {160000000, 0, 0, 0})
         '
         'Label11
@@ -737,7 +732,6 @@ Partial Class FORM_A
         Me.EX1.Name = "EX1"
         Me.EX1.Size = New System.Drawing.Size(115, 20)
         Me.EX1.TabIndex = 14
-        Me.EX1.ThousandsSeparator = True
         Me.EX1.Value = New Decimal(New Integer() {32000, 0, 0, 0})
         '
         'BCALCULATE

@@ -1,0 +1,24 @@
+Option Compare Text
+
+Public Class CALCULO_TESTES
+
+    <Fact>
+    Public Sub O_EXEMPLO_CALCULA_SEM_LICENCA()
+        Dim F As FORM_A = ABRIR()
+        Dim FICHEIRO As String = COPIA_EXEMPLO()
+        ABRIR_PROJECTO(F, FICHEIRO)
+        Assert.True(TESTAR_VEXEMPLO(True))
+        RESPONDER("Yes", "OK", "OK")
+        F.BCALCULATE.PerformClick()
+        Assert.Contains(TX(28), MENSAGENS(1))
+        Assert.StartsWith(TX(48), MENSAGENS(2))
+        For Each FIM As String In {"d1", "m1", "a1", "d2", "m2", "a2", "t"}
+            Assert.True(IO.File.Exists(FICHEIRO & FIM), FIM)
+        Next
+        Dim LINHAS() As String = IO.File.ReadAllLines(FICHEIRO & "d1")
+        Assert.Equal("§", LINHAS(0))
+        Assert.Equal("1#200", LINHAS(1))
+        F.Hide()
+    End Sub
+
+End Class
