@@ -356,7 +356,7 @@ SAIR1:
                         AUX3 = (AUX5 - AUX3) * VF
                         If AUX3 < LX.Value / FCL() Then
                             .Series.Item(CStr(INT10)).Points.AddXY(AUX3 / FC("m"), 0)
-                            .Series.Item(CStr(INT10)).Points.AddXY(AUX3 / FC("m"), COMBOIO(AUX2, 1) * AUX8 / AUX9)
+                            .Series.Item(CStr(INT10)).Points.AddXY(AUX3 / FC("m"), COMBOIO(INT2, 1) * AUX8 / AUX9)
                             .Series.Item(CStr(INT10)).Color = Color.Green
                             .Series.Item(CStr(INT10)).BorderWidth = 5
                         End If
