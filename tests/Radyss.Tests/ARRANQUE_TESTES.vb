@@ -11,4 +11,13 @@ Public Class ARRANQUE_TESTES
         F.Hide()
     End Sub
 
+    <Fact>
+    Public Sub F4_ABRE_ACERCA()
+        Dim F As FORM_A = ABRIR()
+        RESPONDER("OK")
+        F.GetType.GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {New KeyEventArgs(Keys.F4)})
+        Assert.Equal("About", MENSAGENS(0))
+        F.Hide()
+    End Sub
+
 End Class

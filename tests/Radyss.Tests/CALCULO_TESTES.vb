@@ -8,6 +8,7 @@ Public Class CALCULO_TESTES
         Dim FICHEIRO As String = COPIA_EXEMPLO()
         ABRIR_PROJECTO(F, FICHEIRO)
         Assert.True(TESTAR_VEXEMPLO(True))
+        MENSAGENS.Clear()
         RESPONDER("Yes", "OK", "OK")
         F.BCALCULATE.PerformClick()
         Assert.Contains(TX(28), MENSAGENS(1))

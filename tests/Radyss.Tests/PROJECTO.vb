@@ -39,18 +39,10 @@ Public Module PROJECTO
         ESCRITOR.Close()
     End Sub
 
-    ''' <summary>Abre um projecto como BOPEN depois da escolha do ficheiro.</summary>
+    ''' <summary>Abre um projecto com BOPEN, escolhendo FICHEIRO no diálogo.</summary>
     Public Sub ABRIR_PROJECTO(ByVal F As FORM_A, ByVal FICHEIRO As String)
-        NOME_ACTUAL = FICHEIRO
-        FAZER_VEXEMPLO(False)
-        Dim LEITOR As New IO.StreamReader(FICHEIRO, System.Text.Encoding.Default)
-        ESTA_ABRIR = True
-        F.OPENRAD(LEITOR)
-        LEITOR.Close()
-        ESTA_ABRIR = False
-        F.VIRGULARTABELAS()
-        F.VERIFICARCOMBOIO()
-        F.CHECKBOXESTEXT()
+        RESPONDER(FICHEIRO, "OK")
+        F.BOPEN.PerformClick()
     End Sub
 
     ''' <summary>Uma cópia do exemplo numa pasta nova.</summary>
