@@ -22,4 +22,19 @@ Public Class CALCULO_TESTES
         F.Hide()
     End Sub
 
+    <Fact>
+    Public Sub SEM_LICENCA_OUTRO_PROJECTO_E_RECUSADO()
+        Dim F As FORM_A = ABRIR()
+        PREENCHER(F)
+        NOME_ACTUAL = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".radyss")
+        RESPONDER("OK")
+        F.BCALCULATE.PerformClick()
+        Assert.Equal(TX(64), MENSAGENS(0))
+        Assert.False(IO.File.Exists(NOME_ACTUAL & "d1"))
+        Assert.False(CHECK_PARKOU())
+        Assert.False(FREEZAR(1, 10))
+        Assert.False(PAGAR(1, 10))
+        F.Hide()
+    End Sub
+
 End Class
