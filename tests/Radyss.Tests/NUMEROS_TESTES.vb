@@ -69,16 +69,17 @@ Public Class NUMEROS_TESTES
         Dim F As FORM_A = ABRIR()
         F.INICIO.SelectedIndex = 1
         F.LOCA.Checked = False
-        Assert.Equal("12", EDITAR(F, 2, 4, "12."))
+        Dim S As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+        Assert.Equal("12", EDITAR(F, 2, 4, "12" & S))
         Assert.Equal("7", EDITAR(F, 2, 4, "007"))
-        Assert.Equal("0.5", EDITAR(F, 2, 4, ".5"))
-        Assert.Equal("0.5", EDITAR(F, 2, 4, "abc"))
+        Assert.Equal("0" & S & "5", EDITAR(F, 2, 4, S & "5"))
+        Assert.Equal("0" & S & "5", EDITAR(F, 2, 4, "abc"))
         EDITAR(F, 2, 4, "100")
         EDITAR(F, 3, 4, "200")
         Assert.Equal("100", EDITAR(F, 2, 4, "250"))
         COMBOIO_N(F, 1, Nothing, 100, 200, {12, 12}, {2, 8.5})
         EDITAR(F, 2, 2, "Train C")
-        Assert.Equal("6.5", CStr(F.COMBOIOS.Item(3, 7).Value))
+        Assert.Equal(6.5, CDbl(F.COMBOIOS.Item(3, 7).Value))
         Assert.Equal(TX(33), CStr(F.COMBOIOS.Item(3, 2).Value))
         Assert.True(F.GRAF1.Visible)
         Assert.Equal(2, F.GRAF1.Series.Count)

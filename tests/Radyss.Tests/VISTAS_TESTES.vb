@@ -52,7 +52,8 @@ Public Class VISTAS_TESTES
         F.EXPCSV.PerformClick()
         Dim LINHAS() As String = IO.File.ReadAllLines(CSV)
         Assert.Equal(F.RESULT.Rows.Count, LINHAS.Length)
-        Assert.Equal(String.Join(",", Enumerable.Range(0, 4).Select(Function(K) CStr(F.RESULT.Item(K, 3).Value))), String.Join(",", LINHAS(3).Split(","c).Take(4)))
+        Dim CELULAS = Enumerable.Range(0, F.RESULT.Columns.Count).Select(Function(K) "" & CStr(F.RESULT.Item(K, 3).Value))
+        Assert.Equal(String.Join(",", CELULAS.Select(Function(C) If(C.Contains(","), Chr(34) & C & Chr(34), C))), LINHAS(3))
     End Sub
 
     <Fact>
