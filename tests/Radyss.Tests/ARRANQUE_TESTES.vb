@@ -4,7 +4,13 @@ Public Class ARRANQUE_TESTES
 
     <Fact>
     Public Sub O_PROGRAMA_ARRANCA_COM_A_LISTA_DE_COMBOIOS()
+        GRAVA = True
+        CONTADOR = 7464
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\_QuateLin\Radyss", "7", Crypt(IO.Path.GetTempPath()))
+        DIRACTUAL = ""
         Dim F As FORM_A = ABRIR()
+        Assert.Equal(IO.Path.GetTempPath(), DIRACTUAL)
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree("Software\_QuateLin")
         Assert.StartsWith("Radyss", F.Text)
         Assert.Equal(50, F.LCX.Items.Count)
         Assert.Equal(7, F.INICIO.TabPages.Count)
