@@ -292,7 +292,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         ''' <summary>Builds a ZedGraph pane from the chart's present state and draws it.</summary>
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If ChartAreas.Count = 0 Then Exit Sub
+            If ChartAreas.Count = 0 Or Width < 20 Or Height < 20 Then Exit Sub
             Dim AREA As ChartArea = ChartAreas(0)
             Dim PAINEL As New GraphPane(New RectangleF(0, 0, Width, Height), If(Titles.Count > 0, Titles(0).Text, ""), AREA.AxisX.Title, AREA.AxisY.Title)
             PAINEL.IsFontsScaled = False
