@@ -1,5 +1,4 @@
-Option Strict On
-Option Explicit On
+Option Compare Text
 
 Namespace My.Resources
 

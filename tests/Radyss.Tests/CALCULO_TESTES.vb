@@ -8,6 +8,7 @@ Public Class CALCULO_TESTES
         Dim FICHEIRO As String = COPIA_EXEMPLO()
         ABRIR_PROJECTO(F, FICHEIRO)
         Assert.True(TESTAR_VEXEMPLO(True))
+        Assert.Equal(Color.Blue, F.LX.ForeColor)
         MENSAGENS.Clear()
         RESPONDER("Yes", "OK", "OK")
         F.BCALCULATE.PerformClick()
