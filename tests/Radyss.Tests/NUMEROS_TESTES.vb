@@ -43,10 +43,11 @@ Public Class NUMEROS_TESTES
     End Sub
 
     <Fact>
-    Public Sub LEFTF_RIGHTF_E_DIREC_NUNCA_FALHAM()
+    Public Sub LEFTF_RIGHTF_DIREC_E_TITULAR()
         Assert.Equal("", LEFTF(Nothing, 2))
         Assert.Equal("", RIGHTF("abc", -1))
         Assert.Equal("bc", RIGHTF("abc", 2))
+        Assert.Equal("Radyss - P.radyss", TITULAR(IO.Path.Combine(IO.Path.GetTempPath(), "P.radyss")))
         Dim FICHEIRO As String = IO.Path.GetTempFileName()
         Assert.Equal(IO.Path.GetFileName(FICHEIRO), DIREC(FICHEIRO))
         Assert.Equal("", DIREC(FICHEIRO, 1))
