@@ -20,10 +20,11 @@ Public Module MODULO1
     ''' </summary>
     Public Function CRIAR_FORM_A() As FORM_A
         VERIFICAR_SEPARADORES(True)
-        If Not My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & DS & "Software" & DS & "_QuateLin" & DS & "Radyss", "7", Nothing) Is Nothing Then
+        Dim CHAVE7 As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & DS & "Software" & DS & "_QuateLin" & DS & "Radyss", "7", Nothing)
+        If Not CHAVE7 Is Nothing Then
             GRAVA = False
             CONTADOR = 7464
-            DIRACTUAL = Crypt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & DS & "Software" & DS & "_QuateLin" & DS & "Radyss", "7", Nothing))
+            DIRACTUAL = Crypt(CHAVE7)
         End If
         ESTA_ABRIR = True
         CRIAR_FORM_A = New FORM_A

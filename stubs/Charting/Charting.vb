@@ -55,7 +55,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public MustInherit Class ELEMENTO
         Friend GRAFICO As Chart
         Public Property Name As String = ""
-        Protected Sub MUDOU()
+        Friend Sub MUDOU()
             If GRAFICO IsNot Nothing Then GRAFICO.Invalidate()
         End Sub
     End Class
@@ -144,7 +144,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return MINIMO
             End Get
             Set(ByVal VALOR As Double)
-                MINIMO = VALOR : AREA.MUDOU_AREA()
+                MINIMO = VALOR : AREA.MUDOU()
             End Set
         End Property
         Public Property Maximum As Double
@@ -152,7 +152,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return MAXIMO
             End Get
             Set(ByVal VALOR As Double)
-                MAXIMO = VALOR : AREA.MUDOU_AREA()
+                MAXIMO = VALOR : AREA.MUDOU()
             End Set
         End Property
         Public Property Title As String
@@ -160,7 +160,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return TITULO
             End Get
             Set(ByVal VALOR As String)
-                TITULO = VALOR : AREA.MUDOU_AREA()
+                TITULO = VALOR : AREA.MUDOU()
             End Set
         End Property
         Public Property IsReversed As Boolean
@@ -168,7 +168,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return INVERTIDO
             End Get
             Set(ByVal VALOR As Boolean)
-                INVERTIDO = VALOR : AREA.MUDOU_AREA()
+                INVERTIDO = VALOR : AREA.MUDOU()
             End Set
         End Property
     End Class
@@ -187,9 +187,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property InnerPlotPosition As New ElementPosition
         Public Property Position As New ElementPosition
         Public Property IsSameFontSizeForAllAxes As Boolean
-        Friend Sub MUDOU_AREA()
-            MUDOU()
-        End Sub
     End Class
 
     Public Class DataPointCollection
@@ -197,11 +194,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend ReadOnly PONTOS As New PointPairList
         Public Sub AddXY(ByVal X As Double, ByVal Y As Double)
             PONTOS.Add(X, Y)
-            SERIE.MUDOU_SERIE()
+            SERIE.MUDOU()
         End Sub
         Public Sub Clear()
             PONTOS.Clear()
-            SERIE.MUDOU_SERIE()
+            SERIE.MUDOU()
         End Sub
         Public ReadOnly Property Count As Integer
             Get
@@ -224,9 +221,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Legend As String = ""
         Public Property XValueType As ChartValueType
         Public Property YValueType As ChartValueType
-        Friend Sub MUDOU_SERIE()
-            MUDOU()
-        End Sub
     End Class
 
     Public Class Legend
