@@ -343,6 +343,8 @@ Partial Public Class FORM_A
         VERIFICACAOENTER("NTRX")
     End Sub
     Private Sub NTRX_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NTRX.ValueChanged
+        ' An arrow click leaves the focus in COMBOIOS: its edit ends before CP takes CELULAA.
+        COMBOIOS.EndEdit()
         ' A count of 1 hides ATRX, its label and the grid together.
         If NTRX.Value = 1 Then
             ATRX.Visible = False

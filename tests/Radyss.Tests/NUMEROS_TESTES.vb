@@ -89,6 +89,23 @@ Public Class NUMEROS_TESTES
     End Sub
 
     <Fact>
+    Public Sub AS_TRAVESSAS_NAO_ESCREVEM_NA_CELULA_DO_COMBOIO_EM_EDICAO()
+        Dim F As FORM_A = ABRIR()
+        ABRIR_PROJECTO(F, COPIA_EXEMPLO())
+        F.INICIO.SelectedIndex = 1
+        F.LOCA.Checked = False
+        F.COMBOIOS.Focus()
+        F.COMBOIOS.CurrentCell = F.COMBOIOS.Item(3, 7)
+        F.COMBOIOS.BeginEdit(True)
+        F.NTRX.Value = 3
+        F.CP.Focus()
+        F.CP.CurrentCell = F.CP.Item(1, 1)
+        Assert.Equal(2.5, CDbl(F.COMBOIOS.Item(3, 7).Value))
+        Assert.Equal("OK", CStr(F.COMBOIOS.Item(3, 2).Value))
+        F.Hide()
+    End Sub
+
+    <Fact>
     Public Sub UM_VALOR_ERRADO_FICA_ROSA_E_O_CALCULO_E_RECUSADO()
         Dim F As FORM_A = ABRIR()
         Dim FICHEIRO As String = COPIA_EXEMPLO()
