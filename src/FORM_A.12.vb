@@ -256,7 +256,7 @@ Partial Public Class FORM_A
             ' In TX(22) columns an empty left neighbour is filled from the cell above it, but only
             ' when both the source and this cell are numeric.
             If CStr(.Item(.CurrentCell.ColumnIndex, 5).Value) = TEXTU(TX(22)) Then
-                If IsNothing(.Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index).Value) And ENumerico(.Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index - 1).Value) And ENumerico(.Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value) Then
+                If .CurrentRow.Index > 0 AndAlso IsNothing(.Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index).Value) AndAlso ENumerico(.Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index - 1).Value) And ENumerico(.Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value) Then
                     .Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index).Value = .Item(.CurrentCell.ColumnIndex - 1, .CurrentRow.Index - 1).Value
                 End If
             End If

@@ -69,9 +69,9 @@ Partial Public Class FORM_A
                 ORDENAR(A1, 1, UBound(A1))
                 For INT1 = 1 To UBound(A1)
                     For INT2 = 1 To UBound(A1)
-                        ' Keys are matched with a 1e-7 tolerance. Equal keys always match the
-                        ' first AA1 entry, so duplicate rows all take that entry's second-column
-                        ' value.
+                        ' Keys are matched with a 1e-7 tolerance. A used entry's key becomes NaN,
+                        ' which matches nothing, so duplicate rows each keep their own
+                        ' second-column value.
                         If Abs(A1(INT1) - AA1(0, INT2)) < 0.0000001 Then Exit For
                     Next
                     ' INT2 passes UBound(A1) only when the search found no match; that row is then
@@ -79,6 +79,7 @@ Partial Public Class FORM_A
                     If INT2 <= UBound(A1) + 0.1 Then
                         .Item((SBCOMB.Value - 1) * 3 + 3, INT1 + 5).Value = CStr(AA1(1, INT2))
                         .Item((SBCOMB.Value - 1) * 3 + 2, INT1 + 5).Value = CStr(AA1(2, INT2))
+                        AA1(0, INT2) = Double.NaN
                     End If
                 Next
             End If
@@ -133,6 +134,7 @@ Partial Public Class FORM_A
         If ESTA_ABRIR Then Exit Sub
         With CP
             NADAR(CP, 1, 1)
+            If CELULAALK = True Then .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value = CELULAA : Exit Sub
             ' Any of these seven DIREC entries being non-empty means stored results exist.
             ' Answering No restores the value held before the edit.
             If DIREC(NOME_ACTUAL & "d1", 0) <> "" Or
@@ -149,7 +151,6 @@ Partial Public Class FORM_A
                     DELETAR()
                 End If
             End If
-            If CELULAALK = True Then .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value = CELULAA : Exit Sub
             AUX1T = .Item(.CurrentCell.ColumnIndex, .CurrentRow.Index).Value
             If AUX1T = "" Then AUX1T = Nothing
             If ENumerico(CELULAA) = False Then CELULAA = Nothing

@@ -429,16 +429,14 @@ Partial Public Class FORM_A
                 Do While MYFILE.Peek > -1
 
                     AUX2T = MYFILE.ReadLine
-                    ' Each numeric line is an item index, and any other line is skipped. A
-                    ' repeated index just checks the same item again.
-                    If ENumerico(AUX2T) Then
+                    ' Each numeric line is an item index, and any other line, or an index outside
+                    ' the list, is skipped. A repeated index just checks the same item again.
+                    If ENumerico(AUX2T) AndAlso (CInt(AUX2T) >= 0 And CInt(AUX2T) <= LCX.Items.Count - 1) Then
                         AUX1T = LCX.Items(CInt(AUX2T)).ToString
                         ' This is equal only when the item text has no "...", so such items are
                         ' never restored as checked.
                         If AUX1T = Replace((AUX1T), "...", "") Then
-                            If (CInt(AUX2T) >= 0 And CInt(AUX2T) <= LCX.Items.Count - 1) Then
-                                LCX.SetItemChecked(CInt(AUX2T), True)
-                            End If
+                            LCX.SetItemChecked(CInt(AUX2T), True)
                         End If
                     End If
                 Loop

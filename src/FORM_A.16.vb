@@ -49,12 +49,14 @@ Partial Public Class FORM_A
         DIREC(NOME_ACTUAL & "m2", 0) <> "" Or
         DIREC(NOME_ACTUAL & "a2", 0) <> "" Or
         DIREC(NOME_ACTUAL & "t", 0) <> "" Then
-            ' Unlike the other handlers, the user may refuse here. Answering No sets LOCA back to
-            ' checked, and when that changes its state this handler runs again.
+            ' Unlike the other handlers, the user may refuse here. Answering No puts LOCA back as
+            ' it was, with ESTA_ABRIR set so that this handler only switches ReadOnly back.
             If MessageBox.Show(TX(25), "Radyss", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 DELETAR()
             Else
-                LOCA.Checked = True
+                ESTA_ABRIR = True
+                LOCA.Checked = Not LOCA.Checked
+                ESTA_ABRIR = False
             End If
         End If
     End Sub

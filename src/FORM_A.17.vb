@@ -60,11 +60,13 @@ Partial Public Class FORM_A
                 GoTo FIMCZ
             End If
             If VER(0).Text < VER4 Then
+                DEVOLVER = False
                 VER(0).BackColor = Color.Pink
                 ESTA_ABRIR = AXEST
                 GoTo FIMCZ
             End If
             If VER(0).Text > VER5 Then
+                DEVOLVER = False
                 VER(0).BackColor = Color.Pink
                 ESTA_ABRIR = AXEST
                 GoTo FIMCZ

@@ -41,10 +41,15 @@ Partial Public Class FORM_A
             ' Text is written in the system's default ANSI code page.
             sWriter = New StreamWriter(fStream, System.Text.Encoding.Default)
             sWriter.BaseStream.Seek(0, SeekOrigin.Begin)
+            ' Without a bar a detached one counts the steps, so the loop needs no checks.
+            If IsNothing(GPE10) Then GPE10 = New ProgressBar
+            Dim oldMAX As Integer = GPE10.Maximum
+            ' The stream, the button, the bar and the cursor are restored even if a cell can't
+            ' be written.
+            Try
             If Not IsNothing(GPE9) Then GPE9.Visible = False
             If Not IsNothing(GPE10) Then GPE10.Visible = True
             GPE10.Value = 0
-            Dim oldMAX As Integer = GPE10.Maximum
             ' The bar cycles through 31 steps (0 to 30, then back to 0) per row rather than
             ' showing overall progress. Its old maximum is restored afterward.
             GPE10.Maximum = 30
@@ -78,12 +83,14 @@ Partial Public Class FORM_A
                 End If
                 GPE10.Refresh()
             Next
+            Finally
             GPE10.Value = 0
             GPE10.Maximum = oldMAX
             If Not IsNothing(GPE9) Then GPE9.Visible = True
             If Not IsNothing(GPE10) Then GPE10.Visible = False
             sWriter.Close()
             Cursor.Current = cursorValue
+            End Try
         End If
 
     End Sub
@@ -145,9 +152,9 @@ Partial Public Class FORM_A
         If KONTA <= LINGUAPROG.Items.Count - 1 Then
             Return CLI1
         Else
-            ' Without a match, the entry at index 1 is the fallback. An empty list gives an empty
-            ' string.
-            If LINGUAPROG.Items.Count >= 1 Then
+            ' Without a match, the entry at index 1 is the fallback. A list of fewer than two
+            ' entries gives an empty string, which LINGUAR reads as English.
+            If LINGUAPROG.Items.Count >= 2 Then
                 Return LINGUAPROG.Items.Item(1)
             Else
                 Return ""

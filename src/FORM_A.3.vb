@@ -16,6 +16,7 @@ Partial Public Class FORM_A
         Dim IMAX As Integer
         Dim BARRA As ProgressBar
         Dim S1 As Boolean
+        Dim COLUNA_ANTES As Integer
         ' Nothing is read unless DIREC returns a non-empty entry for the results file named by
         ' CAS's first character.
         S1 = Not (DIREC(NOME_ACTUAL + CERRADOS + LEFTF(CAS, 1), 0) = "")
@@ -36,6 +37,7 @@ Partial Public Class FORM_A
                     INICIAL1 = -123456.7089
                     INICIAL2 = -123456.7089
                     AUX2B = False
+                    COLUNA_ANTES = COLUNA
                     ' The first train gets column 1. Later trains advance by 2 when CAS has
                     ' three characters, else by 1. For example, with CAS of length 3 the
                     ' trains land in columns 1, 3 and 5.
@@ -256,7 +258,7 @@ Partial Public Class FORM_A
                                         If S1 Then
                                             INICIAL1 = Math.Abs(CDbl(A2T(2)))
                                             S1 = INICIAL1 = 0
-                                            If S1 Then INICIAL1 = -0.000001
+                                            If S1 Then INICIAL1 = 0.000001
                                         End If
                                         TVY.Item(COLUNA, LINHA).Value = Format((A2T(2) / INICIAL1), "Scientific")
                                     End If
@@ -274,7 +276,7 @@ Partial Public Class FORM_A
                                                 S1 = INICIAL1 = 0
                                                 If S1 Then INICIAL1 = 0.000001
                                                 S1 = INICIAL2 = 0
-                                                If S1 Then INICIAL2 = -0.000001
+                                                If S1 Then INICIAL2 = 0.000001
                                             End If
                                             TVY.Item(COLUNA, LINHA).Value = Format((A2T(1) / INICIAL1), "Scientific")
                                             TVY.Item(COLUNA + 1, LINHA).Value = Format((A2T(2) / INICIAL2), "Scientific")
@@ -287,6 +289,8 @@ Partial Public Class FORM_A
 
                         End If
                     Next
+                    ' A train with no record at any speed got no column, so COLUNA goes back.
+                    If Not AUX2B Then COLUNA = COLUNA_ANTES
                 End If
             Next
         End If

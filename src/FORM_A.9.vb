@@ -74,6 +74,7 @@ Partial Public Class FORM_A
                 fs1 = New FileStream(VARIAVEIS.NOME_ACTUAL & VARIAVEIS.AUX1T & VARIAVEIS.CAS, FileMode.Create, FileAccess.Write)
                 fileSW1 = New StreamWriter(fs1, System.Text.Encoding.Default)
                 fileSW1.BaseStream.Seek(0, SeekOrigin.Begin)  ' Colocar cursor no comienzo
+                Try
 
                 For VARIAVEIS.NCOMB = 1 To SBCOMB.Maximum
                     VARIAVEIS.AUX1B = False
@@ -309,7 +310,9 @@ Partial Public Class FORM_A
                     End If
                 Next
 
+                Finally
                 fileSW1.Close()
+                End Try
             End If
         Next
     End Sub

@@ -217,8 +217,15 @@ Partial Public Class FORM_A
             ' ESTA_ABRIR stays True through OPENRAD and the language switch that follows, and is
             ' cleared only after both.
             ESTA_ABRIR = True
-            OPENRAD(STREAM_FICHEIRO)
-            STREAM_FICHEIRO.Close()
+            ' A file that can't be read is closed again and leaves the handlers working.
+            Try
+                OPENRAD(STREAM_FICHEIRO)
+            Catch
+                ESTA_ABRIR = False
+                Throw
+            Finally
+                STREAM_FICHEIRO.Close()
+            End Try
 
             ' When the file's language differs from the one on screen, LINGUAi keeps the current
             ' choice before CHECKLINGUA switches to the file's language.

@@ -24,6 +24,22 @@ Public Class CALCULO_TESTES
     End Sub
 
     <Fact>
+    Public Sub UM_COMBOIO_NAO_CALCULADO_NAO_DESLOCA_AS_COLUNAS_V_Y()
+        Dim F As FORM_A = ABRIR()
+        ABRIR_PROJECTO(F, COPIA_EXEMPLO())
+        F.LCX.SetItemChecked(0, False)
+        RESPONDER("Yes", "OK", "OK")
+        F.BCALCULATE.PerformClick()
+        F.LCX.SetItemChecked(0, True)
+        F.INICIO.SelectedIndex = 6
+        F.VYC1X.Checked = True : F.VYVMAXX.Checked = True : F.VYVMINX.Checked = True
+        F.BVY.PerformClick()
+        Assert.Equal(3, F.TVY.Columns.Count)
+        Assert.Equal("Train B", CStr(F.TVY.Item(2, 1).Value))
+        F.Hide()
+    End Sub
+
+    <Fact>
     Public Sub SEM_LICENCA_OUTRO_PROJECTO_E_RECUSADO()
         Dim F As FORM_A = ABRIR()
         PREENCHER(F)

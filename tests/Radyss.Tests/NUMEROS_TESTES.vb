@@ -85,6 +85,9 @@ Public Class NUMEROS_TESTES
         Assert.True(F.GRAF1.Visible)
         Assert.Equal(2, F.GRAF1.Series.Count)
         Assert.Equal("1_Train C", F.LCX.Items(0).ToString)
+        COMBOIO_N(F, 1, "Train C", 100, 200, {12, 20}, {3, 3})
+        EDITAR(F, 2, 4, "100")
+        Assert.Equal({"12", "20"}, {CStr(F.COMBOIOS.Item(2, 6).Value), CStr(F.COMBOIOS.Item(2, 7).Value)})
         F.Hide()
     End Sub
 

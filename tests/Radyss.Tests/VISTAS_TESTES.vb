@@ -108,6 +108,20 @@ Public Class VISTAS_TESTES
     End Sub
 
     <Fact>
+    Public Sub NAO_APAGAR_OS_RESULTADOS_DEIXA_A_PROTECCAO_COMO_ESTAVA()
+        For Each ESTADO As Boolean In {True, False}
+            ESTA_ABRIR = True : F.LOCA.Checked = ESTADO : ESTA_ABRIR = False
+            MENSAGENS.Clear() : RESPOSTAS.Clear()
+            RESPONDER("No", "No")
+            F.LOCA.Checked = Not ESTADO
+            Assert.Equal(ESTADO, F.LOCA.Checked)
+            Assert.Equal(ESTADO, F.COMBOIOS.ReadOnly)
+            Assert.Equal(1, MENSAGENS.Count)
+        Next
+        Assert.True(IO.File.Exists(E.FICHEIRO & "d1"))
+    End Sub
+
+    <Fact>
     Public Sub O_DUPLO_CLIQUE_NA_LISTA_REPOE_OS_COMBOIOS_CALCULADOS()
         RESPONDER("No")
         EVENTO(F.LCX, "OnDoubleClick")
