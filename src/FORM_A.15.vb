@@ -426,6 +426,7 @@ Partial Public Class FORM_A
                 ' same code page it was written in.
                 MYFILE = New StreamReader(FS, Encoding.Default)
                 MYFILE.BaseStream.Seek(0, SeekOrigin.Begin)
+                Try
                 Do While MYFILE.Peek > -1
 
                     AUX2T = MYFILE.ReadLine
@@ -440,7 +441,9 @@ Partial Public Class FORM_A
                         End If
                     End If
                 Loop
+                Finally
                 MYFILE.Close()
+                End Try
             End If
         End If
     End Sub

@@ -76,6 +76,7 @@ Partial Public Class FORM_A
         ' control and chart offsets added together plus fixed amounts. Putting the chart in
         ' another container or moving the tab control changes what gets captured.
         printgraph.CopyFromScreen(New Point(Me.Location.X + INICIO.Location.X + GFILME.Location.X + 1, Me.Location.Y + INICIO.Location.Y + GFILME.Location.Y + 45), New Point(0, 0), copy_Area_Size)
+        printgraph.Dispose()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(graphbmp)
     End Sub
@@ -91,6 +92,7 @@ Partial Public Class FORM_A
         graphbmp = New Bitmap(GYT.Bounds.Width, GYT.Bounds.Height)
         printgraph = Graphics.FromImage(graphbmp)
         printgraph.CopyFromScreen(New Point(Me.Location.X + INICIO.Location.X + GYT.Location.X + 1, Me.Location.Y + INICIO.Location.Y + GYT.Location.Y + 45), New Point(0, 0), copy_Area_Size)
+        printgraph.Dispose()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(graphbmp)
     End Sub
@@ -103,6 +105,7 @@ Partial Public Class FORM_A
         graphbmp = New Bitmap(GVY.Bounds.Width, GVY.Bounds.Height)
         printgraph = Graphics.FromImage(graphbmp)
         printgraph.CopyFromScreen(New Point(Me.Location.X + INICIO.Location.X + GVY.Location.X + 1, Me.Location.Y + INICIO.Location.Y + GVY.Location.Y + 45), New Point(0, 0), copy_Area_Size)
+        printgraph.Dispose()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(graphbmp)
     End Sub
@@ -115,6 +118,7 @@ Partial Public Class FORM_A
         graphbmp = New Bitmap(GXY.Bounds.Width, GXY.Bounds.Height)
         printgraph = Graphics.FromImage(graphbmp)
         printgraph.CopyFromScreen(New Point(Me.Location.X + INICIO.Location.X + GXY.Location.X + 1, Me.Location.Y + INICIO.Location.Y + GXY.Location.Y + 45), New Point(0, 0), copy_Area_Size)
+        printgraph.Dispose()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(graphbmp)
     End Sub

@@ -69,9 +69,10 @@ Partial Public Class FORM_A
                     Else
                         AUX2T = GPE1.Item(COLUNA, LINHA).Value
                     End If
-                    ' Quoting keeps an embedded comma from splitting the field.
-                    If AUX2T.Contains(",") Then
-                        AUX2T = Chr(34) & AUX2T & Chr(34)
+                    ' Quoting keeps an embedded comma, quote or line break from splitting the
+                    ' field, and a quote inside is doubled.
+                    If AUX2T.Contains(",") Or AUX2T.Contains(Chr(34)) Or AUX2T.Contains(vbCr) Or AUX2T.Contains(vbLf) Then
+                        AUX2T = Chr(34) & Replace(AUX2T, Chr(34), Chr(34) & Chr(34)) & Chr(34)
                     End If
                     AUX1T = AUX1T & AUX2T
                 Next

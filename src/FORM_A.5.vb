@@ -214,7 +214,7 @@ Partial Public Class FORM_A
             Next
             ' Both limits are forced to straddle zero, then each side is made at least a third of
             ' the other. For example, max 9 and min -1 become max 9 and min -3.
-            If AUX3 < 0 And AUX4 < 0 Then AUX3 = AUX4 / 3
+            If AUX3 < 0 And AUX4 < 0 Then AUX3 = -AUX4 / 3
             If AUX3 > 0 And AUX4 > 0 Then AUX4 = -AUX3 / 3
 
             If Math.Abs(AUX3) < Math.Abs(AUX4) / 3 Then
