@@ -1,4 +1,0 @@
-Partial Class FORM_A
-    Inherits System.Windows.Forms.Form
-
-End Class
