@@ -11,20 +11,20 @@ Partial Public Class FORM_A
 
         ' L is rounded to whole centimetres and split into NSX + 1 equal parts (L = 20 m with
         ' NSX = 9 gives DL = 2 m).
-        VARIAVEIS.L = Math.Round(CDbl(LX.Value * FC("cm")), 0) / 100 : VARIAVEIS.DL = VARIAVEIS.L / (CDbl(NSX.Value + 1))
-        VARIAVEIS.PIDM = CDbl(PIDMX.Value) : VARIAVEIS.PIA = CDbl(PIAX.Value) : VARIAVEIS.PAL = CDbl(PALX.Value)
-        VARIAVEIS.VMAX = Math.Round(CDbl(VMAXX.Value * FC("km/h")), 1) : VARIAVEIS.VMIN = Math.Round(CDbl(VMINX.Value * FC("km/h")), 1)
-        VARIAVEIS.IVA = Math.Round(CDbl(IVAX.Value * FC("km/h")), 1) : VARIAVEIS.NTR = CSByte(NTRX.Value)
-        VARIAVEIS.NMV = CDbl(NMVX.Value)
+        VARIAVEIS.L = Math.Round(LX.Value * FC("cm"), 0) / 100 : VARIAVEIS.DL = VARIAVEIS.L / (NSX.Value + 1)
+        VARIAVEIS.PIDM = PIDMX.Value : VARIAVEIS.PIA = PIAX.Value : VARIAVEIS.PAL = PALX.Value
+        VARIAVEIS.VMAX = Math.Round(VMAXX.Value * FC("km/h"), 1) : VARIAVEIS.VMIN = Math.Round(VMINX.Value * FC("km/h"), 1)
+        VARIAVEIS.IVA = Math.Round(IVAX.Value * FC("km/h"), 1) : VARIAVEIS.NTR = CSByte(NTRX.Value)
+        VARIAVEIS.NMV = NMVX.Value
         If LNMV.Checked = True Then VARIAVEIS.NMV = 50
         ' With NTR = 1 the 100 never takes effect, since ATR enters only multiplied by a zero.
-        If VARIAVEIS.NTR = 1 Then VARIAVEIS.ATR = 100 Else VARIAVEIS.ATR = ((CDbl(ATRX.Value) * FC("cm")) / 100)
+        If VARIAVEIS.NTR = 1 Then VARIAVEIS.ATR = 100 Else VARIAVEIS.ATR = (ATRX.Value * FC("cm") / 100)
         If VARIAVEIS.CAS = "1" Then
-            VARIAVEIS.E = Math.Round(CDbl(EX1.Value) * FC("MPa"), 0) / 1000 : VARIAVEIS.I = Math.Round(CDbl(IX1.Value) * FC("cm") ^ 4, 0) / 100000000.0#
-            VARIAVEIS.MUC = Math.Round(CDbl(MUCX1.Value) * FC("kg/m"), 0) / 1000 : VARIAVEIS.A = CDbl(AX1.Value)
+            VARIAVEIS.E = Math.Round(EX1.Value * FC("MPa"), 0) / 1000 : VARIAVEIS.I = Math.Round(IX1.Value * FC("cm") ^ 4, 0) / 100000000.0#
+            VARIAVEIS.MUC = Math.Round(MUCX1.Value * FC("kg/m"), 0) / 1000 : VARIAVEIS.A = CDbl(AX1.Value)
         Else
-            VARIAVEIS.E = Math.Round(CDbl(EX2.Value) * FC("MPa"), 0) / 1000 : VARIAVEIS.I = Math.Round(CDbl(IX2.Value) * FC("cm") ^ 4, 0) / 100000000.0#
-            VARIAVEIS.MUC = Math.Round(CDbl(MUCX2.Value) * FC("kg/m"), 0) / 1000 : VARIAVEIS.A = CDbl(AX2.Value)
+            VARIAVEIS.E = Math.Round(EX2.Value * FC("MPa"), 0) / 1000 : VARIAVEIS.I = Math.Round(IX2.Value * FC("cm") ^ 4, 0) / 100000000.0#
+            VARIAVEIS.MUC = Math.Round(MUCX2.Value * FC("kg/m"), 0) / 1000 : VARIAVEIS.A = CDbl(AX2.Value)
         End If
         ReDim VARIAVEIS.MODOS(10, CInt(VARIAVEIS.NMV))
         For VARIAVEIS.INT1 = 1 To VARIAVEIS.NMV
@@ -151,11 +151,11 @@ Partial Public Class FORM_A
                                 ' 1 is x, 2 the max, 3 the min, 4 the largest absolute value,
                                 ' and 5 onward the history.
                                 ReDim VARIAVEIS.RES(CInt(NSX.Value), Math.Round(4 + VARIAVEIS.Tmax / VARIAVEIS.INCRET + 1, 0))
-                                VARIAVEIS.NCICLOS = Math.Round(((VARIAVEIS.Tmax / VARIAVEIS.INCRET) + 1.0#) * CDbl(NSX.Value), 0)
+                                VARIAVEIS.NCICLOS = Math.Round(((VARIAVEIS.Tmax / VARIAVEIS.INCRET) + 1.0#) * NSX.Value, 0)
                                 VARIAVEIS.LINHA = 0
-                                VARIAVEIS.DATA2 = VARIAVEIS.TX(48) & Math.Round(CDec((System.DateTime.Now - VARIAVEIS.DATA1).Days), 0) & VARIAVEIS.TX(49) &
-                                Math.Round(CDec((System.DateTime.Now - VARIAVEIS.DATA1).Hours), 0) & VARIAVEIS.TX(50) &
-                                Math.Round(CDec((System.DateTime.Now - VARIAVEIS.DATA1).Minutes), 0) & VARIAVEIS.TX(51)
+                                VARIAVEIS.DATA2 = VARIAVEIS.TX(48) & Math.Round((System.DateTime.Now - VARIAVEIS.DATA1).Days, 0) & VARIAVEIS.TX(49) &
+                                Math.Round((System.DateTime.Now - VARIAVEIS.DATA1).Hours, 0) & VARIAVEIS.TX(50) &
+                                Math.Round((System.DateTime.Now - VARIAVEIS.DATA1).Minutes, 0) & VARIAVEIS.TX(51)
                                 ' AUX8 is a quarter of the crossing time and triggers the sign
                                 ' sampling (twice it for d and m).
                                 VARIAVEIS.FMULT = 0 : VARIAVEIS.AUX8 = VARIAVEIS.L / 4.0# / (VARIAVEIS.VELOC / 3.6)

@@ -149,7 +149,7 @@ Partial Public Class FORM_A
         CP.Columns(0).HeaderText = TX(55)
         CP.Columns(1).HeaderText = TX(56)
         CP.Item(0, 0).Value = TX(16)
-        For INT1 = 1 To 50
+        For INT1 = 1 To SBCOMB.Maximum
             LCX.Items.Add(INT1 & "_...")
         Next INT1
 
@@ -184,7 +184,6 @@ Partial Public Class FORM_A
 
     Private Sub FORM_A_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
         ' F2, F3 and F4 run the same handlers as the Open, Save and About buttons.
         If KeyCode = System.Windows.Forms.Keys.F2 Then
             BOPEN_Click(BOPEN, New System.EventArgs())

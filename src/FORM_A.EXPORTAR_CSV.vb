@@ -23,12 +23,11 @@ Partial Public Class FORM_A
             Exit Sub
         End If
         AUX1T = dlgsaveas.FileName
-        Dim MyMony As Exception
         'delete the existed file
         Try
             ' If the existing file cannot be deleted, AUX1T is cleared and nothing is written.
             If DIREC(AUX1T, 0) <> "" Then My.Computer.FileSystem.DeleteFile(AUX1T, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch MyMony
+        Catch
             AUX1T = ""
         End Try
         If AUX1T <> "" Then
@@ -115,11 +114,11 @@ Partial Public Class FORM_A
         Dim COL2 As Integer
         ' Each block spans COL2-COL1+1 columns. For COMBOIOS, block 2 covers columns 4 to 6.
         If NADAR1.Name = "COMBOIOS" Then
-            COL1 = 1 'Regime Type
-            COL2 = 3 'Minuto
+            COL1 = 1
+            COL2 = 3
         ElseIf NADAR1.Name = "CP" Then
-            COL1 = 1 'Regime Type
-            COL2 = 1 'Minuto
+            COL1 = 1
+            COL2 = 1
         End If
 
         Dim REFERENCIA As Integer

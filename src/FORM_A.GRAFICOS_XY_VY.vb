@@ -171,7 +171,7 @@ FINAL1:     ' DIMENSÕES DO GRÁFICO
             .Series("Z").IsVisibleInLegend = False
             .Series("Z").ChartType = DataVisualization.Charting.SeriesChartType.Line
             .Series("Z").Points.AddXY(0, 0)
-            .Series("Z").Points.AddXY(CDec(LX.Value / FCL()), 0)
+            .Series("Z").Points.AddXY(LX.Value / FCL(), 0)
             .Series("Z").Color = Color.Black
             .Series("Z").BorderWidth = 2
 
@@ -305,7 +305,7 @@ FINAL1:     ' DIMENSÕES DO GRÁFICO
 
 
 FINAL1:     ' DIMENSÕES DO GRÁFICO
-            .ChartAreas("ChartArea1").AxisX.Minimum = CDec(VMINX6.Value)
+            .ChartAreas("ChartArea1").AxisX.Minimum = VMINX6.Value
             .ChartAreas("ChartArea1").AxisX.Maximum = Math.Max(0, VMAXX6.Value)
 
             ' Equal limits become min - 0.5 to min; for example 80 and 80 give 79.5 to 80.
@@ -326,8 +326,8 @@ FINAL1:     ' DIMENSÕES DO GRÁFICO
             .Series.Add("Z")
             .Series("Z").IsVisibleInLegend = False
             .Series("Z").ChartType = DataVisualization.Charting.SeriesChartType.Line
-            .Series("Z").Points.AddXY(CDec(VMINX6.Value), 0)
-            .Series("Z").Points.AddXY(CDec(VMAXX6.Value), 0)
+            .Series("Z").Points.AddXY(VMINX6.Value, 0)
+            .Series("Z").Points.AddXY(VMAXX6.Value, 0)
             .Series("Z").Color = Color.Black
             .Series("Z").BorderWidth = 2
 

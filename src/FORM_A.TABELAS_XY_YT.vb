@@ -256,7 +256,7 @@ Partial Public Class FORM_A
                                 ' Header columns 0 to 4 hold number, train, speed, section and
                                 ' unit. Time labels start at column 5, so column 5 is labelled
                                 ' "T4".
-                                TYT(INT1, LINHA).Value = "T" & Math.Round(CDec(INT1 - 1), 0)
+                                TYT(INT1, LINHA).Value = "T" & Math.Round(INT1 - 1, 0)
                                 If CAS = "1" Then
                                     TYT(3, LINHA).Value = GroupBox1.Text
                                 Else

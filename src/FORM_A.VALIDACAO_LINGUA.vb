@@ -30,8 +30,6 @@ Partial Public Class FORM_A
 
         VER = Controls.Find(VER0, True)
 
-        Dim AA As Color
-
         If VER1 = True Then
 
             ' The decimal separator is switched to the one VIRGULA reports before any parse.
