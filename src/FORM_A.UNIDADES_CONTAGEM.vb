@@ -75,31 +75,31 @@ Partial Public Class FORM_A
     Sub CONVERTER()
         ' Values are saved before the limits move, because changing Minimum or Maximum clamps
         ' Value and would lose the old reading.
-        ReDim VARIAVEIS.A1(23)
-        VARIAVEIS.A1(0) = LX.Value
-        VARIAVEIS.A1(1) = VMAXX2.Value
-        VARIAVEIS.A1(2) = VMINX2.Value
-        VARIAVEIS.A1(3) = IVAX2.Value
-        VARIAVEIS.A1(4) = VMAXX3.Value
-        VARIAVEIS.A1(5) = VMAXX4.Value
-        VARIAVEIS.A1(6) = VMINX4.Value
-        VARIAVEIS.A1(7) = IVAX4.Value
-        VARIAVEIS.A1(8) = VMAXX5.Value
-        VARIAVEIS.A1(9) = VMINX5.Value
-        VARIAVEIS.A1(10) = IVAX5.Value
-        VARIAVEIS.A1(11) = VMAXX6.Value
-        VARIAVEIS.A1(12) = VMINX6.Value
-        VARIAVEIS.A1(13) = IVAX6.Value
-        VARIAVEIS.A1(14) = VMAXX.Value
-        VARIAVEIS.A1(15) = VMINX.Value
-        VARIAVEIS.A1(16) = IVAX.Value
-        VARIAVEIS.A1(17) = ATRX.Value
-        VARIAVEIS.A1(18) = EX1.Value
-        VARIAVEIS.A1(19) = IX1.Value
-        VARIAVEIS.A1(20) = MUCX1.Value
-        VARIAVEIS.A1(21) = EX2.Value
-        VARIAVEIS.A1(22) = IX2.Value
-        VARIAVEIS.A1(23) = MUCX2.Value
+        ReDim A1(23)
+        A1(0) = LX.Value
+        A1(1) = VMAXX2.Value
+        A1(2) = VMINX2.Value
+        A1(3) = IVAX2.Value
+        A1(4) = VMAXX3.Value
+        A1(5) = VMAXX4.Value
+        A1(6) = VMINX4.Value
+        A1(7) = IVAX4.Value
+        A1(8) = VMAXX5.Value
+        A1(9) = VMINX5.Value
+        A1(10) = IVAX5.Value
+        A1(11) = VMAXX6.Value
+        A1(12) = VMINX6.Value
+        A1(13) = IVAX6.Value
+        A1(14) = VMAXX.Value
+        A1(15) = VMINX.Value
+        A1(16) = IVAX.Value
+        A1(17) = ATRX.Value
+        A1(18) = EX1.Value
+        A1(19) = IX1.Value
+        A1(20) = MUCX1.Value
+        A1(21) = EX2.Value
+        A1(22) = IX2.Value
+        A1(23) = MUCX2.Value
         'VALORES LIMITES MINIMO E MAXIMO CONVERTIDOS PARA OS VALORES MAXIMO E MINIMO'
         'VALORES LIMITES MINIMO
         VMAXX2.Minimum = Round(VMAXX2.Minimum * FCDATA("km/h"))
@@ -130,43 +130,43 @@ Partial Public Class FORM_A
         VMINX6.Maximum = Round(VMINX6.Maximum * FCDATA("km/h"))
         IVAX6.Maximum = Round(IVAX6.Maximum * FCDATA("km/h"))
         'VALOR A SER MUDADO CONVERTIDO PARA OS LIMITES EXISTENTES CONVERTIDOS
-        LX.Value = Min(LX.Maximum, Max(LX.Minimum, (Round(VARIAVEIS.A1(0) * FCDATA("cm")))))
-        VMAXX2.Value = Min(VMAXX2.Maximum, Max(VMAXX2.Minimum, (Round(VARIAVEIS.A1(1) * FCDATA("km/h")))))
-        VMINX2.Value = Min(VMINX2.Maximum, Max(VMINX2.Minimum, (Round(VARIAVEIS.A1(2) * FCDATA("km/h")))))
-        IVAX2.Value = Min(IVAX2.Maximum, Max(IVAX2.Minimum, (Round(VARIAVEIS.A1(3) * FCDATA("km/h")))))
-        VMAXX3.Value = Min(VMAXX3.Maximum, Max(VMAXX3.Minimum, (Round(VARIAVEIS.A1(4) * FCDATA("km/h")))))
-        VMAXX4.Value = Min(VMAXX4.Maximum, Max(VMAXX4.Minimum, (Round(VARIAVEIS.A1(5) * FCDATA("km/h")))))
-        VMINX4.Value = Min(VMINX4.Maximum, Max(VMINX4.Minimum, (Round(VARIAVEIS.A1(6) * FCDATA("km/h")))))
-        IVAX4.Value = Min(IVAX4.Maximum, Max(IVAX4.Minimum, (Round(VARIAVEIS.A1(7) * FCDATA("km/h")))))
-        VMAXX5.Value = Min(VMAXX5.Maximum, Max(VMAXX5.Minimum, (Round(VARIAVEIS.A1(8) * FCDATA("km/h")))))
-        VMINX5.Value = Min(VMINX5.Maximum, Max(VMINX5.Minimum, (Round(VARIAVEIS.A1(9) * FCDATA("km/h")))))
-        IVAX5.Value = Min(IVAX5.Maximum, Max(IVAX5.Minimum, (Round(VARIAVEIS.A1(10) * FCDATA("km/h")))))
-        VMAXX6.Value = Min(VMAXX6.Maximum, Max(VMAXX6.Minimum, (Round(VARIAVEIS.A1(11) * FCDATA("km/h")))))
-        VMINX6.Value = Min(VMINX6.Maximum, Max(VMINX6.Minimum, (Round(VARIAVEIS.A1(12) * FCDATA("km/h")))))
-        IVAX6.Value = Min(IVAX6.Maximum, Max(IVAX6.Minimum, (Round(VARIAVEIS.A1(13) * FCDATA("km/h")))))
-        VMAXX.Value = Min(VMAXX.Maximum, Max(VMAXX.Minimum, (Round(VARIAVEIS.A1(14) * FCDATA("km/h")))))
-        VMINX.Value = Min(VMINX.Maximum, Max(VMINX.Minimum, (Round(VARIAVEIS.A1(15) * FCDATA("km/h")))))
-        IVAX.Value = Min(IVAX.Maximum, Max(IVAX.Minimum, (Round(VARIAVEIS.A1(16) * FCDATA("km/h")))))
-        ATRX.Value = Min(ATRX.Maximum, Max(ATRX.Minimum, (Round(VARIAVEIS.A1(17) * FCDATA("cm")))))
-        EX1.Value = Min(EX1.Maximum, Max(EX1.Minimum, (Round(VARIAVEIS.A1(18) * FCDATA("MPa")))))
+        LX.Value = Min(LX.Maximum, Max(LX.Minimum, (Round(A1(0) * FCDATA("cm")))))
+        VMAXX2.Value = Min(VMAXX2.Maximum, Max(VMAXX2.Minimum, (Round(A1(1) * FCDATA("km/h")))))
+        VMINX2.Value = Min(VMINX2.Maximum, Max(VMINX2.Minimum, (Round(A1(2) * FCDATA("km/h")))))
+        IVAX2.Value = Min(IVAX2.Maximum, Max(IVAX2.Minimum, (Round(A1(3) * FCDATA("km/h")))))
+        VMAXX3.Value = Min(VMAXX3.Maximum, Max(VMAXX3.Minimum, (Round(A1(4) * FCDATA("km/h")))))
+        VMAXX4.Value = Min(VMAXX4.Maximum, Max(VMAXX4.Minimum, (Round(A1(5) * FCDATA("km/h")))))
+        VMINX4.Value = Min(VMINX4.Maximum, Max(VMINX4.Minimum, (Round(A1(6) * FCDATA("km/h")))))
+        IVAX4.Value = Min(IVAX4.Maximum, Max(IVAX4.Minimum, (Round(A1(7) * FCDATA("km/h")))))
+        VMAXX5.Value = Min(VMAXX5.Maximum, Max(VMAXX5.Minimum, (Round(A1(8) * FCDATA("km/h")))))
+        VMINX5.Value = Min(VMINX5.Maximum, Max(VMINX5.Minimum, (Round(A1(9) * FCDATA("km/h")))))
+        IVAX5.Value = Min(IVAX5.Maximum, Max(IVAX5.Minimum, (Round(A1(10) * FCDATA("km/h")))))
+        VMAXX6.Value = Min(VMAXX6.Maximum, Max(VMAXX6.Minimum, (Round(A1(11) * FCDATA("km/h")))))
+        VMINX6.Value = Min(VMINX6.Maximum, Max(VMINX6.Minimum, (Round(A1(12) * FCDATA("km/h")))))
+        IVAX6.Value = Min(IVAX6.Maximum, Max(IVAX6.Minimum, (Round(A1(13) * FCDATA("km/h")))))
+        VMAXX.Value = Min(VMAXX.Maximum, Max(VMAXX.Minimum, (Round(A1(14) * FCDATA("km/h")))))
+        VMINX.Value = Min(VMINX.Maximum, Max(VMINX.Minimum, (Round(A1(15) * FCDATA("km/h")))))
+        IVAX.Value = Min(IVAX.Maximum, Max(IVAX.Minimum, (Round(A1(16) * FCDATA("km/h")))))
+        ATRX.Value = Min(ATRX.Maximum, Max(ATRX.Minimum, (Round(A1(17) * FCDATA("cm")))))
+        EX1.Value = Min(EX1.Maximum, Max(EX1.Minimum, (Round(A1(18) * FCDATA("MPa")))))
         ' ^ binds tighter than *, so only the factor is raised to the 4th power: 2.54^4, about
         ' 41.62 cm^4 per inch^4.
-        IX1.Value = Min(IX1.Maximum, Max(IX1.Minimum, (Round(VARIAVEIS.A1(19) * FCDATA("cm") ^ 4))))
-        MUCX1.Value = Min(MUCX1.Maximum, Max(MUCX1.Minimum, (Round(VARIAVEIS.A1(20) * FCDATA("kg/m")))))
-        EX2.Value = Min(EX2.Maximum, Max(EX2.Minimum, (Round(VARIAVEIS.A1(21) * FCDATA("MPa")))))
-        IX2.Value = Min(IX2.Maximum, Max(IX2.Minimum, (Round(VARIAVEIS.A1(22) * FCDATA("cm") ^ 4))))
-        MUCX2.Value = Min(MUCX2.Maximum, Max(MUCX2.Minimum, (Round(VARIAVEIS.A1(23) * FCDATA("kg/m")))))
+        IX1.Value = Min(IX1.Maximum, Max(IX1.Minimum, (Round(A1(19) * FCDATA("cm") ^ 4))))
+        MUCX1.Value = Min(MUCX1.Maximum, Max(MUCX1.Minimum, (Round(A1(20) * FCDATA("kg/m")))))
+        EX2.Value = Min(EX2.Maximum, Max(EX2.Minimum, (Round(A1(21) * FCDATA("MPa")))))
+        IX2.Value = Min(IX2.Maximum, Max(IX2.Minimum, (Round(A1(22) * FCDATA("cm") ^ 4))))
+        MUCX2.Value = Min(MUCX2.Maximum, Max(MUCX2.Minimum, (Round(A1(23) * FCDATA("kg/m")))))
         ' Each train takes three rows. In column 4, the first row holds a length and the next two
         ' hold the lowest and highest speed. Cells that ENumerico rejects are left as they are.
-        For VARIAVEIS.INT1 = 1 To SBCOMB.Maximum
-            If ENumerico(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 1, 4).Value) = True Then COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 1, 4).Value = Round(CDbl(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 1, 4).Value) * FCDATA("m"), 2)
-            If ENumerico(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, 4).Value) = True Then COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, 4).Value = Round(CDbl(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, 4).Value) * FCDATA("km/h"), 1)
-            If ENumerico(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, 4).Value) = True Then COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, 4).Value = Round(CDbl(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, 4).Value) * FCDATA("km/h"), 1)
-            For VARIAVEIS.INT2 = 6 To COMBOIOS.Rows.Count - 1
+        For INT1 = 1 To SBCOMB.Maximum
+            If ENumerico(COMBOIOS(((INT1 - 1) * 3) + 1, 4).Value) = True Then COMBOIOS(((INT1 - 1) * 3) + 1, 4).Value = Round(CDbl(COMBOIOS(((INT1 - 1) * 3) + 1, 4).Value) * FCDATA("m"), 2)
+            If ENumerico(COMBOIOS(((INT1 - 1) * 3) + 2, 4).Value) = True Then COMBOIOS(((INT1 - 1) * 3) + 2, 4).Value = Round(CDbl(COMBOIOS(((INT1 - 1) * 3) + 2, 4).Value) * FCDATA("km/h"), 1)
+            If ENumerico(COMBOIOS(((INT1 - 1) * 3) + 3, 4).Value) = True Then COMBOIOS(((INT1 - 1) * 3) + 3, 4).Value = Round(CDbl(COMBOIOS(((INT1 - 1) * 3) + 3, 4).Value) * FCDATA("km/h"), 1)
+            For INT2 = 6 To COMBOIOS.Rows.Count - 1
                 ' From column 6 on, the second row of a train holds forces and the third holds
                 ' distances.
-                If ENumerico(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, VARIAVEIS.INT2).Value) = True Then COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, VARIAVEIS.INT2).Value = Round(CDbl(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 2, VARIAVEIS.INT2).Value) * FCDATA("kN"), 2)
-                If ENumerico(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, VARIAVEIS.INT2).Value) = True Then COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, VARIAVEIS.INT2).Value = Round(CDbl(COMBOIOS(((VARIAVEIS.INT1 - 1) * 3) + 3, VARIAVEIS.INT2).Value) * FCDATA("m"), 2)
+                If ENumerico(COMBOIOS(((INT1 - 1) * 3) + 2, INT2).Value) = True Then COMBOIOS(((INT1 - 1) * 3) + 2, INT2).Value = Round(CDbl(COMBOIOS(((INT1 - 1) * 3) + 2, INT2).Value) * FCDATA("kN"), 2)
+                If ENumerico(COMBOIOS(((INT1 - 1) * 3) + 3, INT2).Value) = True Then COMBOIOS(((INT1 - 1) * 3) + 3, INT2).Value = Round(CDbl(COMBOIOS(((INT1 - 1) * 3) + 3, INT2).Value) * FCDATA("m"), 2)
             Next
         Next
     End Sub
@@ -179,19 +179,19 @@ Partial Public Class FORM_A
     End Function
     Sub DDTT()
         ' LX is rounded to whole cm and then turned into m. /3.6 below turns km/h into m/s.
-        VARIAVEIS.L = (Round(LX.Value * FC("cm")) / 100)
-        VARIAVEIS.PIDM = PIDMX.Value
-        VARIAVEIS.PIA = PIAX.Value
-        VARIAVEIS.VMAX = Round(VMAXX.Value * FC("km/h"), 1)
-        VARIAVEIS.VMIN = Round(VMINX.Value * FC("km/h"), 1)
+        L = (Round(LX.Value * FC("cm")) / 100)
+        PIDM = PIDMX.Value
+        PIA = PIAX.Value
+        VMAX = Round(VMAXX.Value * FC("km/h"), 1)
+        VMIN = Round(VMINX.Value * FC("km/h"), 1)
         ' The step is the crossing time divided by the number of steps. Example: 20 m at 360 km/h
         ' (100 m/s) over 1000 steps gives 0.0002 s. The highest speed gives the smallest step.
-        VARIAVEIS.AUX1T = (VARIAVEIS.L / (VARIAVEIS.VMAX / 3.6) / (VARIAVEIS.PIDM)).ToString("0.0000000")
-        VARIAVEIS.AUX2T = (VARIAVEIS.L / (VARIAVEIS.VMIN / 3.6) / (VARIAVEIS.PIDM)).ToString("0.0000000")
-        Label7.Text = VARIAVEIS.TL7 & " (dt=" & VARIAVEIS.AUX1T & " s <-> " & VARIAVEIS.AUX2T & " s )"
-        VARIAVEIS.AUX1T = (VARIAVEIS.L / (VARIAVEIS.VMAX / 3.6) / (VARIAVEIS.PIA)).ToString("0.0000000")
-        VARIAVEIS.AUX2T = (VARIAVEIS.L / (VARIAVEIS.VMIN / 3.6) / (VARIAVEIS.PIA)).ToString("0.0000000")
-        Label6.Text = VARIAVEIS.TL6 & " (dt=" & VARIAVEIS.AUX1T & " s <-> " & VARIAVEIS.AUX2T & " s )"
+        AUX1T = (L / (VMAX / 3.6) / (PIDM)).ToString("0.0000000")
+        AUX2T = (L / (VMIN / 3.6) / (PIDM)).ToString("0.0000000")
+        Label7.Text = TL7 & " (dt=" & AUX1T & " s <-> " & AUX2T & " s )"
+        AUX1T = (L / (VMAX / 3.6) / (PIA)).ToString("0.0000000")
+        AUX2T = (L / (VMIN / 3.6) / (PIA)).ToString("0.0000000")
+        Label6.Text = TL6 & " (dt=" & AUX1T & " s <-> " & AUX2T & " s )"
     End Sub
     Sub RESULTCLEAN()
 
@@ -250,7 +250,7 @@ Partial Public Class FORM_A
                     VARIA1 = True
                 End If
             Next
-            If CStr(COMBOIOS(((ICOMB - 1) * 3) + 3, 2).Value) = VARIAVEIS.TX(33) And VARIA1 = True Then
+            If CStr(COMBOIOS(((ICOMB - 1) * 3) + 3, 2).Value) = TX(33) And VARIA1 = True Then
                 ' The 1.0001 keeps VELMAX in the loop despite floating-point build-up. IVAX must
                 ' be above zero, because a Step of 0 never ends the loop.
                 For VELd As Double = VELMIN To VELMAX * 1.0001 Step VELINC
