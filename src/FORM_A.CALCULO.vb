@@ -30,15 +30,14 @@ Partial Public Class FORM_A
         For INT1 = 1 To NMV
             MODOS(1, INT1) = 0 : MODOS(2, INT1) = INT1
             ' ω_n = (nπ/L)² √(EI/m), where 97.409... is π⁴.
-            MODOS(3, INT1) = (((((INT1) ^ 4 * 97.40909103400242 * E * 1000000.0#) *
-            I) / (L ^ 4)) / MUC) ^ (1.0# / 2.0#)
+            MODOS(3, INT1) = (INT1 ^ 4 * 97.40909103400242 * E * 1000000.0# * I / L ^ 4 / MUC) ^ 0.5
             MODOS(4, INT1) = MODOS(3, INT1) / 2 / Math.PI
             ' wd is fixed from mode 1 and reused for every mode, so the loop must start at 1.
             ' Mode 1 needs A of at most 1, or the square root below turns negative and gives
             ' NaN.
             If INT1 = 1 Then wd = MODOS(3, INT1) * A
-            MODOS(5, INT1) = (((MODOS(3, INT1) ^ 2 - wd ^ 2) ^ 0.5))
-            MODOS(7, INT1) = ((MODOS(5, INT1) ^ 2 + wd ^ 2) ^ 0.5)
+            MODOS(5, INT1) = (MODOS(3, INT1) ^ 2 - wd ^ 2) ^ 0.5
+            MODOS(7, INT1) = (MODOS(5, INT1) ^ 2 + wd ^ 2) ^ 0.5
         Next
 
         ' Modes are kept up to max(30 Hz, 1.5 f1, f3), so at least three stay. f1 = 5 Hz and
